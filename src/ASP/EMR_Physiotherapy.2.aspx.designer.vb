@@ -5,11 +5,6 @@ Namespace ASP
 Partial Public Class emr_physiotherapy_aspx
     Inherits Global.EMR_Physiotherapy
 
-    '''<summary>
-    '''rptr_ipload control.
-    '''</summary>
-    Protected WithEvents rptr_ipload As Global.System.Web.UI.WebControls.Repeater
-
     Public Sub __DataBinding__control91(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim container As System.Web.UI.WebControls.RepeaterItem
         Dim target As System.Web.UI.HtmlControls.HtmlInputHidden = CType(sender, System.Web.UI.HtmlControls.HtmlInputHidden)

@@ -9,15 +9,6 @@ Namespace ASP
 Partial Public Class emr_physiotherapy_aspx
     Inherits Global.EMR_Physiotherapy
 
-    '''<summary>
-    '''rptr_loadDet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptr_loadDet As Global.System.Web.UI.WebControls.Repeater
-
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control132() As HtmlTableCell
         Dim result As HtmlTableCell
