@@ -126,7 +126,6 @@ Partial Class EMR_Physiotherapy
                     PhysiotherapyScheduleDto.DiagnosisDescript = strdiag
 
                     PhysiotherapyScheduleDiagnosisDto.diagremark = DirectCast(rptrdiagnosis.Items(D2).FindControl("txtdiagremark"), System.Web.UI.HtmlControls.HtmlInputText).Value
-                    PhysiotherapyScheduleDiagnosisDto.diagremark = PhysiotherapyScheduleDiagnosisDto.diagremark.Replace("'", "''")
                     PhysiotherapyScheduleDiagnosisDtoList.Add(PhysiotherapyScheduleDiagnosisDto)
                 End If
             Next
@@ -145,7 +144,6 @@ Partial Class EMR_Physiotherapy
                     If startdate > enddate Then
                         enddate = startdate
                     End If
-                    plist = plist.TrimEnd("~")
                     Dim str() As String = plist.Split("~")
 
                     For j = 0 To str.Length - 1 Step 2
@@ -155,7 +153,6 @@ Partial Class EMR_Physiotherapy
                         PhysiotherapyprocedureDto.phydate = startdate
                         PhysiotherapyprocedureDto.times = 1
                         PhysiotherapyprocedureDto.psn_slno = Val(DirectCast(rptr_load.Items(i).FindControl("hdnSessionCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
-                        PhysiotherapyprocedureDto.ph_remark = PhysiotherapyprocedureDto.ph_remark.Replace("'", "''")
                         PhysiotherapyprocedureDtoList.Add(PhysiotherapyprocedureDto)
 
                     Next

@@ -127,6 +127,10 @@ Partial Class EMR_Physiotherapy
         End Try
     End Function
 
+    Protected Sub btloaddate_ServerClick(sender As Object, e As EventArgs) Handles btloaddate.ServerClick
+        LoaddateIP()
+    End Sub
+
     Public Function LoadsessionsonChange() As Boolean
         Dim objBLLPhysioThera As New PhysiotherapyScheduleBLL
         Dim ddlsessionList As New HtmlSelect
@@ -188,7 +192,7 @@ Partial Class EMR_Physiotherapy
                     rptrSelect1.DataBind()
                     Dim i1 As Integer = 0
                     For Sessioncount As Integer = 0 To rptrSelect1.Items.Count - 1
-                        CType(rptrSelect1.Items.Item(Sessioncount).FindControl("hdncodedescremark"), HtmlInputHidden).Value = dtdata(i1)("PcodeLIST")
+                        CType(rptrSelect1.Items.Item(Sessioncount).FindControl("hdncodedescremark"), HtmlInputHidden).Value = dtdata.Rows(i1)("PcodeLIST")
                         i1 = i1 + 1
                     Next
 
@@ -357,6 +361,67 @@ Partial Class EMR_Physiotherapy
     Protected Sub btnGenerate_ServerClick(sender As Object, e As EventArgs) Handles btnGenerate.ServerClick
         Loaddate()
     End Sub
+
+    ''' <summary>
+    ''' Builds the outpatient schedule rows of rptr_load from the scheduling inputs: the dates from
+    ''' txtSDate to txtEDate (every day, the ticked week days, or every txtIntervalDays days), at most
+    ''' txtNooftimes dates when it is given, one row per ticked session, each with the ticked procedures.
+    ''' </summary>
+    Public Function Loaddate() As Boolean
+        Dim objGenFun As New GenFunction
+        Dim dtDates As New DataTable
+        Dim ScheduleStartDate, ScheduleEndDate, pdate As Date
+        Dim weekDays() As HtmlInputCheckBox = {chkWDay01, chkWDay02, chkWDay03, chkWDay04, chkWDay05, chkWDay06, chkWDay07}
+        Dim sessions As New List(Of String())
+        Dim plist As String = ""
+        Dim mix As String = ""
+        Dim prlist As String = ""
+        Dim interval As Integer = 1
+        Dim count As Integer = 0
+        Try
+            objGenFun.ConvertToDate(txtSDate.Value.Trim(), ScheduleStartDate, "dd/MM/yyyy")
+            objGenFun.ConvertToDate(txtEDate.Value.Trim(), ScheduleEndDate, "dd/MM/yyyy")
+            If cmbSchType.Value = "M" AndAlso Val(txtIntervalDays.Value) >= 1 Then interval = Val(txtIntervalDays.Value)
+            For Each item As RepeaterItem In rptSession.Items
+                If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
+                    sessions.Add({CType(item.FindControl("hdnSessionCode"), HtmlInputHidden).Value, CType(item.FindControl("hdnSessionDesc"), HtmlInputHidden).Value})
+                End If
+            Next
+            If sessions.Count = 0 Then sessions.Add({"", ""})
+            For Each item As RepeaterItem In rptProcSelection.Items
+                If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
+                    Dim code As String = CType(item.FindControl("hdnPdcode"), HtmlInputHidden).Value
+                    plist = plist & IIf(plist = "", "", "~") & code & "~"
+                    mix = mix & code & "~~" & CType(item.FindControl("hdnPdcDesc"), HtmlInputHidden).Value & "~"
+                End If
+            Next
+            If mix <> "" Then
+                prlist = CreateProcedureTable(New Dictionary(Of String, String) From {{"pcode", ""}, {"pdate", txtSDate.Value.Trim()}, {"type", ""}, {"mix", mix}})(0)
+            End If
+
+            For Each col As String In {"PDATE", "sessionName", "sessionCode", "prdata", "prlist", "saved", "PHY_RESULTSTATUS", "PHY_STOPDATE", "physiocode", "StartDate", "EndDate"}
+                dtDates.Columns.Add(col, If(col = "PDATE", GetType(Date), GetType(String)))
+            Next
+            pdate = ScheduleStartDate
+            While pdate <= ScheduleEndDate AndAlso (Val(txtNooftimes.Value) < 1 OrElse count < Val(txtNooftimes.Value))
+                If cmbSchType.Value <> "W" OrElse weekDays(pdate.DayOfWeek).Checked Then
+                    count += 1
+                    For Each session As String() In sessions
+                        dtDates.Rows.Add(pdate, session(1), session(0), plist, prlist, "0", "", "", hidPhysioCode.Value, txtSDate.Value.Trim(), txtEDate.Value.Trim())
+                    Next
+                End If
+                pdate = pdate.AddDays(interval)
+            End While
+            rptr_load.DataSource = dtDates
+            rptr_load.DataBind()
+            RunScript("drawtable();hidecopyall();", True)
+            Return True
+        Catch ex As Exception
+            objGenFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to load physiotherapy dates.');", False)
+            Return False
+        End Try
+    End Function
 
     Public Sub loadPhysioProcedures()
         Dim objschedule As New PhysiotherapyScheduleBLL

@@ -134,9 +134,9 @@ Partial Class EMR_Physiotherapy
                 proclist = ""
                 datastr = ""
                 gen.ConvertToDate(CType(rpt.Items(cnt).FindControl("txtphydate"), HtmlInputText).Value, dtpCreated, "dd/MM/yyyy")
-                ' Procedures are fetched by hidPhysioCode and the row's parsed date, so each bound
+                ' Procedures are fetched by hidphyDetCode and the row's parsed date, so each bound
                 ' row costs one more query.
-                datatable = gen1.getprevprocedures(hidPhysioCode.Value, dtpCreated, "")
+                datatable = gen1.getprevprocedures(hidphyDetCode.Value, dtpCreated, "")
                 If datatable.Rows.Count > 0 Then
                     For Each dr As DataRow In datatable.Rows
                         If proclist <> "" Then
@@ -155,7 +155,7 @@ Partial Class EMR_Physiotherapy
                         datastr = datastr + "         <input type='hidden' id='hidcode' value='" & HttpUtility.HtmlEncode(Convert.ToString(dr.Item("pd_code"))) & "'>"
                         datastr = datastr + "     </td>"
                         datastr = datastr + "     <td style='width: 55%;'>"
-                        datastr = datastr + "         " & HttpUtility.HtmlEncode(Convert.ToString(dr.Item("phy_remarks"))) & "'"
+                        datastr = datastr + "         " & HttpUtility.HtmlEncode(Convert.ToString(dr.Item("phy_remarks")))
                         datastr = datastr + "     </td>"
                         datastr = datastr + "     <td style='width: 5%;'>"
                         datastr = datastr + "     </td>"

@@ -164,6 +164,17 @@ Partial Public Class emr_physiotherapy_aspx
     End Sub
 
     <DebuggerNonUserCode()>
+    Private Function __BuildControl__control152() As HtmlTableCell
+        Dim result As HtmlTableCell
+        Dim cell As New HtmlTableCell("td")
+        Dim rowNumber As DataBoundLiteralControl = __BuildControl__control153()
+        Dim parser As IParserAccessor = cell
+        parser.AddParsedSubObject(rowNumber)
+        result = cell
+        Return result
+    End Function
+
+    <DebuggerNonUserCode()>
     Private Function __BuildControl__control155() As HtmlInputText
         Dim result As HtmlInputText
         Dim input As New HtmlInputText()

@@ -474,5 +474,66 @@ Partial Public Class emr_physiotherapy_aspx
         container = CType(target.BindingContainer, RepeaterItem)
         target.Value = Convert.ToString(CDate(container.DataItem("PHY_REQDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture)
     End Sub
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControl__control42() As DataBoundLiteralControl
+        Dim result As DataBoundLiteralControl
+        Dim control As DataBoundLiteralControl = New DataBoundLiteralControl(8, 7)
+        control.TemplateControl = Me
+        control.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td class=""PhysioView"">" & vbCrLf & "                                                    ")
+        control.SetStaticString(1, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td class=""PhysioView"">" & vbCrLf & "                                                    ")
+        control.SetStaticString(2, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td class=""PhysioView"">" & vbCrLf & "                                                    ")
+        control.SetStaticString(3, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td class=""PhysioView"">" & vbCrLf & "                                                    <span class=""spnPatientName"">")
+        control.SetStaticString(4, "</span>" & vbCrLf & "                                                </td>" & vbCrLf & "                                                <td>" & vbCrLf & "                                                    <img class=""PhysioDelete"" data-physiocode='")
+        control.SetStaticString(5, "' id='imgDelete' src='../Img/Clear.png' alt='Delete' title='Delete' ")
+        control.SetStaticString(6, ">" & vbCrLf & "                                                    <img class=""PhysioView"" id='ImgEntered' src='../img/ConfirmGreen.png' alt='Entered' title='Result Entered' ")
+        control.SetStaticString(7, ">" & vbCrLf & "                                                </td>" & vbCrLf & "                                            </tr>" & vbCrLf & "                                ")
+        AddHandler control.DataBinding, AddressOf __DataBind__control42
+        result = control
+        Return result
+    End Function
+
+    Public Sub __DataBind__control42(sender As Object, e As EventArgs)
+        Dim container As RepeaterItem
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        container = CType(target.BindingContainer, RepeaterItem)
+        target.SetDataBoundString(0, Convert.ToString(CDate(container.DataItem("PHY_STARTDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, Convert.ToString(CDate(container.DataItem("PHY_ENDDATE")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(2, Convert.ToString(container.DataItem("DOC_NAME").ToString(), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(3, Convert.ToString(container.DataItem("TREATMENT").ToString(), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(4, Convert.ToString(container.DataItem("PHYSIOCODE").ToString(), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(5, Convert.ToString(IIf(Val(container.DataItem("RESULTENTERED").ToString()) = 0, "", "style='display:none;'"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(6, Convert.ToString(IIf(Val(container.DataItem("RESULTENTERED").ToString()) > 0, "", "style='display:none;'"), CultureInfo.CurrentCulture))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control39(__ctrl As Control)
+        Dim literal As DataBoundLiteralControl = __BuildControl__control40()
+        Dim reqDateField As HtmlInputHidden
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+        reqDateField = __BuildControl__control41()
+        parser.AddParsedSubObject(reqDateField)
+        parser.AddParsedSubObject(__BuildControl__control42())
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Sub __BuildControl__control50(__ctrl As Control)
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </tbody> </table>" & vbCrLf & "                                "))
+    End Sub
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Private Function __BuildControlrptPhysioData() As Repeater
+        Dim result As Repeater
+        Dim control As Repeater = New Repeater()
+        rptPhysioData = control
+        control.TemplateControl = Me
+        control.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control38))
+        control.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control39))
+        control.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control50))
+        control.ID = "rptPhysioData"
+        result = control
+        Return result
+    End Function
 End Class
 End Namespace

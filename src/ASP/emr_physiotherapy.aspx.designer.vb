@@ -986,6 +986,230 @@ Partial Public Class emr_physiotherapy_aspx
 
     End Function
 
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Sub __BuildControl__control51(ByVal __ctrl As System.Web.UI.Control)
+
+        Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(13248, 1892, True))
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control56() As System.Web.UI.DataBoundLiteralControl
+
+        Dim ctrl As System.Web.UI.DataBoundLiteralControl
+
+        ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
+
+        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+
+        AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control56)
+
+        Return ctrl
+
+    End Function
+
+    Public Sub __DataBind__control56(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
+        __ctrl = CType(sender, Global.System.Web.UI.DataBoundLiteralControl)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.SetDataBoundString(0, Global.System.Convert.ToString((Container.ItemIndex + 1), Global.System.Globalization.CultureInfo.CurrentCulture))
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control57() As System.Web.UI.HtmlControls.HtmlInputHidden
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
+
+        __ctrl.Attributes("type") = "hidden"
+
+        __ctrl.ID = "hdnSlno"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control57)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control57(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          (Container.ItemIndex + 1), _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control55() As System.Web.UI.HtmlControls.HtmlTableCell
+
+        Dim ctrl As System.Web.UI.HtmlControls.HtmlTableCell
+
+        ctrl = New System.Web.UI.HtmlControls.HtmlTableCell("td")
+
+        ctrl.Attributes("style") = "width: 5%;"
+
+        Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+
+        __parser.AddParsedSubObject(Me.__BuildControl__control56)
+
+        __parser.AddParsedSubObject(Me.__BuildControl__control57)
+
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
+
+        Return ctrl
+
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control59() As System.Web.UI.HtmlControls.HtmlInputText
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputText
+
+        __ctrl.Attributes("type") = "text"
+
+        __ctrl.Attributes("class") = "DateCss Mandatory "
+
+        __ctrl.Attributes("readonly") = "readonly"
+
+        __ctrl.Name = "txtphydate"
+
+        __ctrl.ID = "txtphydate"
+
+        __ctrl.Attributes("placeholder") = "dd/mm/yyyy"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control59)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control59(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputText)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          CDate(Container.DataItem("PDATE")).ToString("dd/MM/yyyy", Global.System.Globalization.CultureInfo.InvariantCulture), _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control60() As System.Web.UI.HtmlControls.HtmlInputHidden
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
+
+        __ctrl.Attributes("type") = "hidden"
+
+        __ctrl.ID = "hdnPhyStatus"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control60)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control60(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          Container.DataItem("PHY_RESULTSTATUS").ToString, _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control61() As System.Web.UI.HtmlControls.HtmlInputHidden
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
+
+        __ctrl.Attributes("type") = "hidden"
+
+        __ctrl.ID = "hdnPhyStopDate"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control61)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control61(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          Container.DataItem("PHY_STOPDATE").ToString, _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control62() As System.Web.UI.HtmlControls.HtmlInputHidden
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
+
+        __ctrl.Attributes("type") = "hidden"
+
+        __ctrl.ID = "hdnStartDate"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control62)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control62(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          Container.DataItem("StartDate").ToString, _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function __BuildControl__control63() As System.Web.UI.HtmlControls.HtmlInputHidden
+
+        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
+
+        __ctrl.Attributes("type") = "hidden"
+
+        __ctrl.ID = "hdnEnddate"
+
+        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control63)
+
+        Return __ctrl
+
+    End Function
+
+    Public Sub __DataBinding__control63(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim Container As System.Web.UI.WebControls.RepeaterItem
+        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
+        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
+        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
+        __ctrl.Value = Global.System.Convert.ToString( _
+          Container.DataItem("EndDate").ToString, _
+          Global.System.Globalization.CultureInfo.CurrentCulture)
+
+    End Sub
 
 End Class
 End Namespace
