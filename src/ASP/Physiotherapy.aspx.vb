@@ -8,6 +8,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope>
 Partial Public Class emr_physiotherapy_aspx
     Inherits Global.EMR_Physiotherapy
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
