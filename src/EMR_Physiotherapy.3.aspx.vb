@@ -311,7 +311,7 @@ Partial Class EMR_Physiotherapy
                         If strplist <> "" Then
                             strplist = strplist + "~"
                         End If
-                        strplist = strplist & dr("pd_code") & "~" & ""
+                        strplist = strplist & dr("pd_code") & "~" & Convert.ToString(dr("phy_remarks"))
                         strtable = strtable + "<table id='temptable' class='temp' cellspacing='0' cellpadding='0' style='width: 100%;'>"
                         strtable = strtable + "<tbody>"
                         strtable = strtable + "  <tr>"
