@@ -10,13 +10,9 @@ if [ "$(pg_su -d "$DB" -c "select count(*) from pg_tables where schemaname='publ
 fi
 start_site "$top/site" "$RUN_DIR" "$HTTP_PORT" "$FCGI_PORT" || exit 1
 
-# Example patients from the comment at the top of db/seed.sql; the visit date is today.
+# Example patients from the comment at the top of db/seed.sql; the visit date is today. UserCode and
+# HoCode sign the user in through the sign-in stand-in (stubs/SignIn.vb).
 base=http://127.0.0.1:$HTTP_PORT today=$(date +%d/%m/%Y)
-op="/EMR/Physiotherapy.aspx?OPIP=OP&Pt_No=P1001&DoCode=D100&VisitNo=V1&VisitDate=$today&IpNo=&AdmitDate=&CvSlno=&Callfrom=&RequestOnly=N&Popup=N"
-ip="/EMR/Physiotherapy.aspx?OPIP=IP&Pt_No=P1002&DoCode=D100&VisitNo=&VisitDate=&IpNo=IP1&AdmitDate=06/01/2025&CvSlno=1&Callfrom=&RequestOnly=N&Popup=N"
-signin() { echo "$base/SignIn.ashx?UserCode=U1&DoCode=D100&HoCode=H1&ReturnUrl=$(node -p 'encodeURIComponent(process.argv[1])' "$1")"; }
 echo "Site running at $base (logs in $RUN_DIR; stop with: bash run.sh stop)"
-echo "Outpatient page:  $base$op"
-echo "  sign in first:  $(signin "$op")"
-echo "Inpatient page:   $base$ip"
-echo "  sign in first:  $(signin "$ip")"
+echo "Outpatient: $base/EMR/Physiotherapy.aspx?OPIP=OP&Pt_No=P1001&DoCode=D100&VisitNo=V1&VisitDate=$today&UserCode=U1&HoCode=H1"
+echo "Inpatient:  $base/EMR/Physiotherapy.aspx?OPIP=IP&Pt_No=P1002&DoCode=D100&IpNo=IP1&AdmitDate=06/01/2025&CvSlno=1&UserCode=U1&HoCode=H1"

@@ -1,17 +1,33 @@
 ' Stand-in for the hospital's sign-in, which is not part of these files.
-' GET /SignIn.ashx?UserCode=U1&DoCode=D1&HoCode=H1[&ReturnUrl=...] puts the three codes in the
-' session and goes back to ReturnUrl; without UserCode it shows a small form.
+' A request that carries UserCode (with DoCode and HoCode) in its query string signs that user in:
+' the three codes go into the session before the page runs. GET /SignIn.ashx, where the page sends
+' a request with no signed-in user, shows a small form for them and goes back to ReturnUrl.
 Imports System.Web
 Imports System.Web.SessionState
 
 Public Class SignInStub
-    Implements IHttpHandler, IRequiresSessionState
+    Implements IHttpHandler, IHttpModule, IRequiresSessionState
 
     Public ReadOnly Property IsReusable As Boolean Implements IHttpHandler.IsReusable
         Get
             Return True
         End Get
     End Property
+
+    Public Sub Init(application As HttpApplication) Implements IHttpModule.Init
+        AddHandler application.PostAcquireRequestState, Sub() SignIn(HttpContext.Current)
+    End Sub
+
+    Public Sub Dispose() Implements IHttpModule.Dispose
+    End Sub
+
+    Private Shared Sub SignIn(context As HttpContext)
+        Dim q = context.Request.QueryString
+        If context.Session Is Nothing OrElse String.IsNullOrEmpty(q("UserCode")) Then Return
+        For Each key In {"UserCode", "DoCode", "HoCode"}
+            context.Session(key) = q(key)
+        Next
+    End Sub
 
     Public Sub ProcessRequest(context As HttpContext) Implements IHttpHandler.ProcessRequest
         Dim q = context.Request.QueryString
@@ -20,12 +36,7 @@ Public Class SignInStub
             context.Response.ContentType = "text/html"
             context.Response.Write("<form method=""get"">UserCode <input name=""UserCode""> DoCode <input name=""DoCode""> HoCode <input name=""HoCode"">" &
                 "<input type=""hidden"" name=""ReturnUrl"" value=""" & HttpUtility.HtmlAttributeEncode(back) & """> <input type=""submit"" value=""Sign in""></form>")
-            Return
-        End If
-        For Each key In {"UserCode", "DoCode", "HoCode"}
-            context.Session(key) = q(key)
-        Next
-        If String.IsNullOrEmpty(back) Then
+        ElseIf String.IsNullOrEmpty(back) Then
             context.Response.ContentType = "text/plain"
             context.Response.Write("signed in")
         Else
