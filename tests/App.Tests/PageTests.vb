@@ -48,6 +48,14 @@ Public Class PageTests
     End Function
 
     <Fact>
+    Public Sub PageSendsAUserWhoIsNotSignedInToSignIn()
+        Dim http As New Net.Http.HttpClient(New Net.Http.HttpClientHandler With {.AllowAutoRedirect = False})
+        Dim r = http.GetAsync(If(Environment.GetEnvironmentVariable("PHYSIO_URL"), "http://127.0.0.1:8081") & "/EMR/Physiotherapy.aspx?" & Op(Key(), Key("V"))).Result
+        Assert.Equal(Net.HttpStatusCode.Found, r.StatusCode)
+        Assert.Contains("/SignIn.ashx?ReturnUrl=%2fEMR%2fPhysiotherapy.aspx", r.Headers.Location.OriginalString)
+    End Sub
+
+    <Fact>
     Public Sub OutpatientVisitShowsConsultationReferralAndTherapists()
         Dim pt = Key(), visit = Key("V"), referrer = Key("D"), therapist = Key("T")
         Insert("doctor", New With {.do_code = therapist, .doc_name = "Therapist " & therapist, .is_physio = "Y"})
