@@ -995,59 +995,6 @@ Partial Public Class emr_physiotherapy_aspx
     End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-    Private Function __BuildControl__control56() As System.Web.UI.DataBoundLiteralControl
-
-        Dim ctrl As System.Web.UI.DataBoundLiteralControl
-
-        ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
-
-        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
-        ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
-
-        AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control56)
-
-        Return ctrl
-
-    End Function
-
-    Public Sub __DataBind__control56(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
-        __ctrl = CType(sender, Global.System.Web.UI.DataBoundLiteralControl)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.SetDataBoundString(0, Global.System.Convert.ToString((Container.ItemIndex + 1), Global.System.Globalization.CultureInfo.CurrentCulture))
-
-    End Sub
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-    Private Function __BuildControl__control57() As System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
-
-        __ctrl.Attributes("type") = "hidden"
-
-        __ctrl.ID = "hdnSlno"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control57)
-
-        Return __ctrl
-
-    End Function
-
-    Public Sub __DataBinding__control57(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          (Container.ItemIndex + 1), _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
-
-    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control55() As System.Web.UI.HtmlControls.HtmlTableCell
 
         Dim ctrl As System.Web.UI.HtmlControls.HtmlTableCell
@@ -1058,9 +1005,9 @@ Partial Public Class emr_physiotherapy_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
 
-        __parser.AddParsedSubObject(Me.__BuildControl__control56)
+        __parser.AddParsedSubObject(Me.__BuildControl__control122)
 
-        __parser.AddParsedSubObject(Me.__BuildControl__control57)
+        __parser.AddParsedSubObject(Me.__BuildControl__control123)
 
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                "))
 
@@ -1068,148 +1015,32 @@ Partial Public Class emr_physiotherapy_aspx
 
     End Function
 
+    ' rptr_load's row-number and date cells hold the same fields as rptr_loadDet's (control122 to
+    ' control129) and the same date box as rptr_ipload (control90), so those builders serve both.
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control59() As System.Web.UI.HtmlControls.HtmlInputText
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputText
-
-        __ctrl.Attributes("type") = "text"
-
-        __ctrl.Attributes("class") = "DateCss Mandatory "
-
-        __ctrl.Attributes("readonly") = "readonly"
-
-        __ctrl.Name = "txtphydate"
-
-        __ctrl.ID = "txtphydate"
-
-        __ctrl.Attributes("placeholder") = "dd/mm/yyyy"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control59)
-
-        Return __ctrl
-
+        Return Me.__BuildControl__control90()
     End Function
-
-    Public Sub __DataBinding__control59(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputText)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          CDate(Container.DataItem("PDATE")).ToString("dd/MM/yyyy", Global.System.Globalization.CultureInfo.InvariantCulture), _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control60() As System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
-
-        __ctrl.Attributes("type") = "hidden"
-
-        __ctrl.ID = "hdnPhyStatus"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control60)
-
-        Return __ctrl
-
+        Return Me.__BuildControl__control126()
     End Function
-
-    Public Sub __DataBinding__control60(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          Container.DataItem("PHY_RESULTSTATUS").ToString, _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control61() As System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
-
-        __ctrl.Attributes("type") = "hidden"
-
-        __ctrl.ID = "hdnPhyStopDate"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control61)
-
-        Return __ctrl
-
+        Return Me.__BuildControl__control127()
     End Function
-
-    Public Sub __DataBinding__control61(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          Container.DataItem("PHY_STOPDATE").ToString, _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control62() As System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
-
-        __ctrl.Attributes("type") = "hidden"
-
-        __ctrl.ID = "hdnStartDate"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control62)
-
-        Return __ctrl
-
+        Return Me.__BuildControl__control128()
     End Function
-
-    Public Sub __DataBinding__control62(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          Container.DataItem("StartDate").ToString, _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
 
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Function __BuildControl__control63() As System.Web.UI.HtmlControls.HtmlInputHidden
-
-        Dim __ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
-
-        __ctrl.Attributes("type") = "hidden"
-
-        __ctrl.ID = "hdnEnddate"
-
-        AddHandler __ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBinding__control63)
-
-        Return __ctrl
-
+        Return Me.__BuildControl__control129()
     End Function
-
-    Public Sub __DataBinding__control63(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim Container As System.Web.UI.WebControls.RepeaterItem
-        Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputHidden)
-        Container = CType(__ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        __ctrl.Value = Global.System.Convert.ToString( _
-          Container.DataItem("EndDate").ToString, _
-          Global.System.Globalization.CultureInfo.CurrentCulture)
-
-    End Sub
 
 End Class
 End Namespace

@@ -15,6 +15,11 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return c
         End Function
 
+        ''' <summary>A request or referral number given as text; "" or text that is no number gives 0.</summary>
+        Public Shared Function Code(text As String) As Integer
+            Return CInt(Val(text))
+        End Function
+
         Private Shared Function Command(c As NpgsqlConnection, sql As String, args() As Object) As NpgsqlCommand
             Dim cmd As New NpgsqlCommand(sql, c)
             For i = 0 To args.Length - 1

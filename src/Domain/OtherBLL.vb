@@ -11,7 +11,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>Cancels the request unless one of its schedule rows has a result.</summary>
         Public Function CancelSchedule(physioCode As String) As Boolean
             Return Db.Table("UPDATE physio_request r SET phc_cancel = 'Y' WHERE physiocode = @p0 AND NOT EXISTS " &
-                "(SELECT 1 FROM physio_schedule s WHERE s.physiocode = r.physiocode AND s.resultentered IS NOT NULL) RETURNING physiocode", CInt(Val(physioCode))).Rows.Count > 0
+                "(SELECT 1 FROM physio_schedule s WHERE s.physiocode = r.physiocode AND s.resultentered IS NOT NULL) RETURNING physiocode", Db.Code(physioCode)).Rows.Count > 0
         End Function
 
     End Class
@@ -42,7 +42,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         Public Function GetReferrenceTransferDetails(cvSlno As String, type As String) As DataTable
-            Return Db.Table("SELECT d.doc_name AS doctor, r.do_code AS docode, r.remarks FROM ip_referral r LEFT JOIN doctor d ON d.do_code = r.do_code WHERE r.cv_slno = @p0", CInt(Val(cvSlno)))
+            Return Db.Table("SELECT d.doc_name AS doctor, r.do_code AS docode, r.remarks FROM ip_referral r LEFT JOIN doctor d ON d.do_code = r.do_code WHERE r.cv_slno = @p0", Db.Code(cvSlno))
         End Function
 
     End Class

@@ -13,10 +13,6 @@ Namespace Cylaza.Mediware.CAS.Domain
         Private Const ProcedureList As String = "SELECT pd_code, pdc_desc FROM physio_procedure ORDER BY pdc_desc"
         Private Const HasResult As String = "CASE WHEN bool_or(s.resultentered IS NOT NULL) THEN 'Y' ELSE 'N' END AS phy_resultstatus, max(s.phy_stopdate) AS phy_stopdate"
 
-        Private Shared Function Code(physioCode As String) As Integer
-            Return CInt(Val(physioCode))
-        End Function
-
         Private Shared Function Setting(name As String, missing As String) As String
             Return Db.Scalar("SELECT COALESCE((SELECT value FROM setting WHERE name = @p0), @p1)", name, missing)
         End Function
@@ -52,7 +48,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return Db.Table("SELECT s.pd_code, p.pdc_desc, s.phy_remarks, s.phy_resultstatus, s.phy_stopdate, s.phy_continuedate, s.prc_cancel, s.resultentered, " &
                 "s.pd_code || '~' || COALESCE(s.phy_remarks, '') || '~' || p.pdc_desc AS physiotherapy_procedure " &
                 "FROM physio_schedule s JOIN physio_procedure p ON p.pd_code = s.pd_code " &
-                "WHERE s.physiocode = @p0 AND s.phy_date = @p1 AND (@p2 = '' OR s.psn_slno::text = @p2) ORDER BY s.psn_slno, p.pdc_desc", Code(physioCode), dt, sessionCode)
+                "WHERE s.physiocode = @p0 AND s.phy_date = @p1 AND (@p2 = '' OR s.psn_slno::text = @p2) ORDER BY s.psn_slno, p.pdc_desc", Db.Code(physioCode), dt, sessionCode)
         End Function
 
         Public Function getreferenceremark(visitNo As String) As DataTable
@@ -85,7 +81,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>All physio diagnoses; pdn_physiocode and pdc_remarks are set for those the request holds.</summary>
         Public Function LoadDiagnosis(doCode As String, physioCode As String) As DataTable
             Return Db.Table("SELECT g.diag_code, g.diag_desc, n.pdn_physiocode, n.pdc_remarks FROM physio_diagnosis g " &
-                "LEFT JOIN physio_request_diagnosis n ON n.diag_code = g.diag_code AND n.pdn_physiocode = @p0 ORDER BY g.diag_desc", Code(physioCode))
+                "LEFT JOIN physio_request_diagnosis n ON n.diag_code = g.diag_code AND n.pdn_physiocode = @p0 ORDER BY g.diag_desc", Db.Code(physioCode))
         End Function
 
         Public Function PhysiotherapyInsert(dto As PhysiotherapyScheduleDto, diagnoses As List(Of PhysiotherapyScheduleDiagnosisDto), procedures As List(Of PhysiotherapyprocedureDto), opip As String) As Boolean
@@ -139,17 +135,17 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "s.physiocode, to_char(r.phy_startdate, 'DD/MM/YYYY') AS startdate, to_char(r.phy_enddate, 'DD/MM/YYYY') AS enddate " &
                 "FROM physio_schedule s JOIN physio_request r ON r.physiocode = s.physiocode LEFT JOIN physio_session n ON n.psn_slno = s.psn_slno " &
                 "WHERE r.pt_no = @p0 AND s.physiocode = @p1 GROUP BY s.phy_date, s.psn_slno, n.psc_desc, s.physiocode, r.phy_startdate, r.phy_enddate ORDER BY 1, 3",
-                ptNo, Code(physioCode))
+                ptNo, Db.Code(physioCode))
         End Function
 
         ''' <summary>One row per date of the request; phy_times is the stored frequency.</summary>
         Public Function GetprevScheduledatesip(ptNo As String, physioCode As String) As DataTable
             Return Db.Table("SELECT s.phy_date AS pdate, s.physiocode, max(s.phy_times) AS phy_times FROM physio_schedule s JOIN physio_request r ON r.physiocode = s.physiocode " &
-                "WHERE r.pt_no = @p0 AND s.physiocode = @p1 GROUP BY s.phy_date, s.physiocode ORDER BY 1", ptNo, Code(physioCode))
+                "WHERE r.pt_no = @p0 AND s.physiocode = @p1 GROUP BY s.phy_date, s.physiocode ORDER BY 1", ptNo, Db.Code(physioCode))
         End Function
 
         Public Function getresultstatus(physioCode As String, dt As Date) As Integer
-            Return Db.Scalar("SELECT count(*) FROM physio_schedule WHERE physiocode = @p0 AND phy_date = @p1 AND resultentered IS NOT NULL", Code(physioCode), dt)
+            Return Db.Scalar("SELECT count(*) FROM physio_schedule WHERE physiocode = @p0 AND phy_date = @p1 AND resultentered IS NOT NULL", Db.Code(physioCode), dt)
         End Function
 
         Public Function Loadfrequency() As DataTable
@@ -158,12 +154,12 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         Public Function Loadsession(frequencySlno As String) As DataTable
             Return Db.Table("SELECT n.psn_slno, n.psc_desc, NULL::text AS phy_resultstatus, NULL::text AS phy_stopdate FROM physio_frequency_session f " &
-                "JOIN physio_session n ON n.psn_slno = f.psn_slno WHERE f.pfn_slno = @p0 ORDER BY n.psn_slno", Code(frequencySlno))
+                "JOIN physio_session n ON n.psn_slno = f.psn_slno WHERE f.pfn_slno = @p0 ORDER BY n.psn_slno", Db.Code(frequencySlno))
         End Function
 
         Public Function Loadprevsession(physioCode As String, dt As Date) As DataTable
             Return Db.Table("SELECT s.psn_slno, n.psc_desc, " & HasResult & " FROM physio_schedule s LEFT JOIN physio_session n ON n.psn_slno = s.psn_slno " &
-                "WHERE s.physiocode = @p0 AND s.phy_date = @p1 GROUP BY s.psn_slno, n.psc_desc ORDER BY 1", Code(physioCode), dt)
+                "WHERE s.physiocode = @p0 AND s.phy_date = @p1 GROUP BY s.psn_slno, n.psc_desc ORDER BY 1", Db.Code(physioCode), dt)
         End Function
 
     End Class
