@@ -305,7 +305,7 @@ Partial Class EMR_Physiotherapy
                 strplist = ""
                 strtable = ""
                 GF.ConvertToDate(DirectCast(rptr_load.Items(j).FindControl("txtphydate"), System.Web.UI.HtmlControls.HtmlInputText).Value, date1, "dd/MM/yyyy")
-                dt1 = BLL_schedule.getprevprocedures(hidPhysioCode.Value, date1, "")
+                dt1 = BLL_schedule.getprevprocedures(hidPhysioCode.Value, date1, DirectCast(rptr_load.Items(j).FindControl("hdnSessionCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                 If dt1.Rows.Count > 0 Then
                     For Each dr As Data.DataRow In dt1.Rows
                         If strplist <> "" Then

@@ -134,9 +134,9 @@ Partial Class EMR_Physiotherapy
                 proclist = ""
                 datastr = ""
                 gen.ConvertToDate(CType(rpt.Items(cnt).FindControl("txtphydate"), HtmlInputText).Value, dtpCreated, "dd/MM/yyyy")
-                ' Procedures are fetched by hidphyDetCode and the row's parsed date, so each bound
+                ' Procedures are fetched by hidphyDetCode, the row's parsed date and its session, so each bound
                 ' row costs one more query.
-                datatable = gen1.getprevprocedures(hidphyDetCode.Value, dtpCreated, "")
+                datatable = gen1.getprevprocedures(hidphyDetCode.Value, dtpCreated, CType(rpt.Items(cnt).FindControl("hdnSessionCode"), HtmlInputHidden).Value)
                 If datatable.Rows.Count > 0 Then
                     For Each dr As DataRow In datatable.Rows
                         If proclist <> "" Then

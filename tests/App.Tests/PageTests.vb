@@ -74,16 +74,23 @@ Public Class PageTests
 
     <Fact>
     Public Sub OutpatientVisitShowsItsSavedRequestAndSchedule()
-        Dim pt = Key(), visit = Key("V"), procedure = NewProcedure()
+        Dim pt = Key(), visit = Key("V"), procedure = NewProcedure(), evening = NewProcedure(), session = NewSession()
         Dim code = SavedRequest(pt, "O", visit, procedure)
+        Insert("physio_schedule", New With {.physiocode = CInt(code), .phy_date = Today, .psn_slno = CInt(session), .pd_code = evening, .phy_remarks = "late"})
+        Dim stored = Function() Sql("SELECT phy_date, psn_slno, pd_code, phy_remarks FROM physio_schedule WHERE physiocode = @p0 ORDER BY 1, 2", CInt(code)).
+            Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+        Dim before = stored()
         Dim page As New PageClient
         page.Open(Op(pt, visit))
         Assert.Equal(code, page.Fields("hidPhysioCode"))
         Assert.Equal("Heat " & pt, page.Fields("txtTreatments"))
         Assert.Equal("2", page.Fields("txtEndDate"))
         Assert.Contains("data-phycode='" & code & "'", page.Html)
-        Assert.Equal({D(Today), D(Today.AddDays(1))}, page.Values("rptr_load$", "hdndate"))
-        Assert.Equal(procedure & "~slow", page.Values("rptr_load$", "hdnplist")(0))
+        Assert.Equal({D(Today), D(Today), D(Today.AddDays(1))}, page.Values("rptr_load$", "hdndate"))
+        Assert.Equal({procedure & "~slow", evening & "~late", procedure & "~slow"}, page.Values("rptr_load$", "hdnplist"))
+        page.Click("btSave")
+        Assert.Contains("ShowSuccess('Updated Physiotherapy.')", page.Html)
+        Assert.Equal(before, stored())
     End Sub
 
     <Fact>
@@ -279,14 +286,15 @@ Public Class PageTests
 
     <Fact>
     Public Sub AnEarlierRequestsScheduleShowsItsProcedures()
-        Dim pt = Key(), procedure = NewProcedure()
+        Dim pt = Key(), procedure = NewProcedure(), evening = NewProcedure()
         Dim code = SavedRequest(pt, "O", Key("V"), procedure)
+        Insert("physio_schedule", New With {.physiocode = CInt(code), .phy_date = Today, .psn_slno = CInt(NewSession()), .pd_code = evening})
         Dim page As New PageClient
         page.Open(Op(pt, Key("V")))
         page.Fields("hidphyDetCode") = code
         page.Click("btnLoadDetails")
-        Assert.Equal({D(Today), D(Today.AddDays(1))}, page.Values("rptr_loadDet$", "hdndate"))
-        Assert.Equal({procedure & "~", procedure & "~"}, page.Values("rptr_loadDet$", "hdnplist"))
+        Assert.Equal({D(Today), D(Today), D(Today.AddDays(1))}, page.Values("rptr_loadDet$", "hdndate"))
+        Assert.Equal({procedure & "~", evening & "~", procedure & "~"}, page.Values("rptr_loadDet$", "hdnplist"))
     End Sub
 
     <Fact>
