@@ -366,6 +366,8 @@ Partial Class EMR_Physiotherapy
     ''' Builds the outpatient schedule rows of rptr_load from the scheduling inputs: the dates from
     ''' txtSDate to txtEDate (every day, the ticked week days, or every txtIntervalDays days), at most
     ''' txtNooftimes dates when it is given, one row per ticked session, each with the ticked procedures.
+    ''' A request-only call (RequestOnly=Y, no schedule section) gives one row a day from txtStartDate
+    ''' for txtEndDate days, with no session and no procedure.
     ''' </summary>
     Public Function Loaddate() As Boolean
         Dim objGenFun As New GenFunction
@@ -378,23 +380,29 @@ Partial Class EMR_Physiotherapy
         Dim prlist As String = ""
         Dim interval As Integer = 1
         Dim count As Integer = 0
+        Dim requestOnly As Boolean = Request.Item("RequestOnly") = "Y"
         Try
-            objGenFun.ConvertToDate(txtSDate.Value.Trim(), ScheduleStartDate, "dd/MM/yyyy")
-            objGenFun.ConvertToDate(txtEDate.Value.Trim(), ScheduleEndDate, "dd/MM/yyyy")
-            If cmbSchType.Value = "M" AndAlso Val(txtIntervalDays.Value) >= 1 Then interval = Val(txtIntervalDays.Value)
-            For Each item As RepeaterItem In rptSession.Items
-                If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
-                    sessions.Add({CType(item.FindControl("hdnSessionCode"), HtmlInputHidden).Value, CType(item.FindControl("hdnSessionDesc"), HtmlInputHidden).Value})
-                End If
-            Next
+            If requestOnly Then
+                objGenFun.ConvertToDate(txtStartDate.Value.Trim(), ScheduleStartDate, "dd/MM/yyyy")
+                ScheduleEndDate = ScheduleStartDate.AddDays(Val(txtEndDate.Value) - 1)
+            Else
+                objGenFun.ConvertToDate(txtSDate.Value.Trim(), ScheduleStartDate, "dd/MM/yyyy")
+                objGenFun.ConvertToDate(txtEDate.Value.Trim(), ScheduleEndDate, "dd/MM/yyyy")
+                If cmbSchType.Value = "M" AndAlso Val(txtIntervalDays.Value) >= 1 Then interval = Val(txtIntervalDays.Value)
+                For Each item As RepeaterItem In rptSession.Items
+                    If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
+                        sessions.Add({CType(item.FindControl("hdnSessionCode"), HtmlInputHidden).Value, CType(item.FindControl("hdnSessionDesc"), HtmlInputHidden).Value})
+                    End If
+                Next
+                For Each item As RepeaterItem In rptProcSelection.Items
+                    If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
+                        Dim code As String = CType(item.FindControl("hdnPdcode"), HtmlInputHidden).Value
+                        plist = plist & IIf(plist = "", "", "~") & code & "~"
+                        mix = mix & code & "~~" & CType(item.FindControl("hdnPdcDesc"), HtmlInputHidden).Value & "~"
+                    End If
+                Next
+            End If
             If sessions.Count = 0 Then sessions.Add({"", ""})
-            For Each item As RepeaterItem In rptProcSelection.Items
-                If CType(item.FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
-                    Dim code As String = CType(item.FindControl("hdnPdcode"), HtmlInputHidden).Value
-                    plist = plist & IIf(plist = "", "", "~") & code & "~"
-                    mix = mix & code & "~~" & CType(item.FindControl("hdnPdcDesc"), HtmlInputHidden).Value & "~"
-                End If
-            Next
             If mix <> "" Then
                 prlist = CreateProcedureTable(New Dictionary(Of String, String) From {{"pcode", ""}, {"pdate", txtSDate.Value.Trim()}, {"type", ""}, {"mix", mix}})(0)
             End If
@@ -403,8 +411,8 @@ Partial Class EMR_Physiotherapy
                 dtDates.Columns.Add(col, If(col = "PDATE", GetType(Date), GetType(String)))
             Next
             pdate = ScheduleStartDate
-            While pdate <= ScheduleEndDate AndAlso (Val(txtNooftimes.Value) < 1 OrElse count < Val(txtNooftimes.Value))
-                If cmbSchType.Value <> "W" OrElse weekDays(pdate.DayOfWeek).Checked Then
+            While pdate <= ScheduleEndDate AndAlso (requestOnly OrElse Val(txtNooftimes.Value) < 1 OrElse count < Val(txtNooftimes.Value))
+                If requestOnly OrElse cmbSchType.Value <> "W" OrElse weekDays(pdate.DayOfWeek).Checked Then
                     count += 1
                     For Each session As String() In sessions
                         dtDates.Rows.Add(pdate, session(1), session(0), plist, prlist, "0", "", "", hidPhysioCode.Value, txtSDate.Value.Trim(), txtEDate.Value.Trim())

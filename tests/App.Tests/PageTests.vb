@@ -198,6 +198,23 @@ Public Class PageTests
     End Sub
 
     <Fact>
+    Public Sub RequestOnlySaveStoresOneDotRowADayFromTheStartDate()
+        Dim pt = Key()
+        Dim page As New PageClient
+        page.Open(Op(pt, Key("V")) & "&RequestOnly=Y")
+        page.Fields("txtTreatments") = "Hot packs and stretching"
+        page.Click("btSave")
+        Assert.Contains("ShowError('Warning','No data to save');", page.Html)
+        page.Fields("txtEndDate") = "3"
+        page.Click("btSave")
+        Assert.Contains("ShowSuccess('Updated Physiotherapy.')", page.Html)
+        Dim rows = Sql("SELECT r.phy_resultstatus, r.phn_duration, r.phy_enddate, s.phy_date, s.pd_code FROM physio_request r JOIN physio_schedule s USING (physiocode) WHERE pt_no = @p0 ORDER BY s.phy_date", pt).Rows
+        Assert.Equal({Today, Today.AddDays(1), Today.AddDays(2)}, rows.Cast(Of DataRow).Select(Function(r) CDate(r("phy_date"))))
+        Assert.All(rows.Cast(Of DataRow), Sub(r) Assert.Equal({"R", "3", CStr(Today.AddDays(2)), "."}, {r(0), r(1).ToString(), CStr(r(2)), r(4)}))
+        Assert.Equal({D(Today), D(Today.AddDays(1)), D(Today.AddDays(2))}, page.Values("rptr_load$", "hdndate"))
+    End Sub
+
+    <Fact>
     Public Sub NewRequestAsksFirstThenStartsANewSchedule()
         Dim pt = Key(), ipNo = Key("I")
         Dim query = Ip(pt, ipNo)
