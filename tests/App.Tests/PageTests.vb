@@ -208,9 +208,10 @@ Public Class PageTests
         page.Fields("txtEndDate") = "3"
         page.Click("btSave")
         Assert.Contains("ShowSuccess('Updated Physiotherapy.')", page.Html)
-        Dim rows = Sql("SELECT r.phy_resultstatus, r.phn_duration, r.phy_enddate, s.phy_date, s.pd_code FROM physio_request r JOIN physio_schedule s USING (physiocode) WHERE pt_no = @p0 ORDER BY s.phy_date", pt).Rows
-        Assert.Equal({Today, Today.AddDays(1), Today.AddDays(2)}, rows.Cast(Of DataRow).Select(Function(r) CDate(r("phy_date"))))
-        Assert.All(rows.Cast(Of DataRow), Sub(r) Assert.Equal({"R", "3", CStr(Today.AddDays(2)), "."}, {r(0), r(1).ToString(), CStr(r(2)), r(4)}))
+        ' Status, days, end and row dates as days from today, procedure.
+        Dim rows = Sql("SELECT concat_ws(' ', r.phy_resultstatus, r.phn_duration, r.phy_enddate - @p1::date, s.phy_date - @p1::date, s.pd_code) FROM physio_request r " &
+            "JOIN physio_schedule s USING (physiocode) WHERE pt_no = @p0 ORDER BY s.phy_date", pt, Today).Rows
+        Assert.Equal({"R 3 2 0 .", "R 3 2 1 .", "R 3 2 2 ."}, rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Assert.Equal({D(Today), D(Today.AddDays(1)), D(Today.AddDays(2))}, page.Values("rptr_load$", "hdndate"))
     End Sub
 
