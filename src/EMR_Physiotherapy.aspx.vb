@@ -223,7 +223,7 @@ Partial Class EMR_Physiotherapy
                 End While
                 strBuilder = strBuilder & "</tbody>"
             Else
-                strBuilder = strBuilder & "<tr><td colspan=8>No data available in table</td></tr>"
+                strBuilder = strBuilder & "<table id='tblphysiotherapylist' class='CommonTable dataTable' width='100%' border='0' cellspacing='0' ><tr><td colspan=8>No data available in table</td></tr>"
             End If
             strBuilder = strBuilder & "</table>"
             Return strBuilder

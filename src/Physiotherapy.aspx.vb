@@ -190,14 +190,12 @@ Partial Public Class EMR_Physiotherapy
                         If ds("PHY_RESULTSTATUS") = "Y" Then
                             ' The cancel flag is checked before ResultEntered, so a cancelled
                             ' procedure shows as cancelled even when a result exists.
-                            If Not IsDBNull(ds("PRC_CANCEL")) Then
+                            If Not IsDBNull(ds("PRC_CANCEL")) AndAlso ds("PRC_CANCEL") = "Y" Then
 
-                                If ds("PRC_CANCEL") = "Y" Then
-                                    ' Cancelled and completed rows render the remark box disabled.
-                                    ' All other states leave it editable.
-                                    StrTable = StrTable & "<tr><td style='width:40%;'>" & HtmlText(ds("PDC_DESC")) & "<input type='hidden' id='hiddesc' value='" & HtmlText(ds("PDC_DESC")) & "'/><input type='hidden' id='hidcode' runat='server' value='" & HtmlText(ds("PD_CODE")) & "'/></td><td style='width:50%;'><input type='text' runat='server' maxlength='250' disabled id='txtproremark' value='" & HtmlText(ds("phy_remarks").ToString.Replace("'", "")) & "'/></td>"
-                                    StrTable = StrTable & "<td><div id='deldiv'><img id='imgcancelled' src='../img/Rejected.png' alt='Result entered' title='Result Cancelled'></div></td>"
-                                End If
+                                ' Cancelled and completed rows render the remark box disabled.
+                                ' All other states leave it editable.
+                                StrTable = StrTable & "<tr><td style='width:40%;'>" & HtmlText(ds("PDC_DESC")) & "<input type='hidden' id='hiddesc' value='" & HtmlText(ds("PDC_DESC")) & "'/><input type='hidden' id='hidcode' runat='server' value='" & HtmlText(ds("PD_CODE")) & "'/></td><td style='width:50%;'><input type='text' runat='server' maxlength='250' disabled id='txtproremark' value='" & HtmlText(ds("phy_remarks").ToString.Replace("'", "")) & "'/></td>"
+                                StrTable = StrTable & "<td><div id='deldiv'><img id='imgcancelled' src='../img/Rejected.png' alt='Result entered' title='Result Cancelled'></div></td>"
                             ElseIf Not IsDBNull(ds("ResultEntered")) Then
                                 StrTable = StrTable & "<tr><td style='width:40%;'>" & HtmlText(ds("PDC_DESC")) & "<input type='hidden' id='hiddesc' value='" & HtmlText(ds("PDC_DESC")) & "'/><input type='hidden' id='hidcode' runat='server' value='" & HtmlText(ds("PD_CODE")) & "'/></td><td style='width:50%;'><input type='text' runat='server' maxlength='250' disabled id='txtproremark' value='" & HtmlText(ds("phy_remarks").ToString.Replace("'", "")) & "'/></td>"
                                 StrTable = StrTable & "<td><div id='deldiv'><img id='imgcompleted' src='../img/ConfirmGreen.png' alt='Result entered' title='Result entered'></div></td>"

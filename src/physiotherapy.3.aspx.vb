@@ -22,18 +22,18 @@ Partial Class EMR_Physiotherapy
             gen.ConvertToDate(txtEDate.Value, dtpToDate, "dd/MM/yyyy")
             gen.ConvertToDate(txtSDate.Value, dtpFromDate, "dd/MM/yyyy")
             Dim Msgtext As String = ""
-            ' The clash test runs only when the repeater holds at least two rows, and then only
-            ' the first row is compared. With one row or none, the plain new-request prompt is
-            ' used.
-            If rpt.Items.Count - 1 > 0 Then
+            ' The clash test runs when the repeater holds a row, and only the first row is compared:
+            ' the saved rows all carry the same request's start and end dates. With no row, the
+            ' plain new-request prompt is used.
+            If rpt.Items.Count > 0 Then
                 For itm As Integer = 0 To 0
                     gen.ConvertToDate(CType(rpt.Items(itm).FindControl("hdnEnddate"), HtmlInputHidden).Value, dtpScheduleToDate, "dd/MM/yyyy")
                     gen.ConvertToDate(CType(rpt.Items(itm).FindControl("hdnStartDate"), HtmlInputHidden).Value, dtpCreated, "dd/MM/yyyy")
                     ' Both ranges are inclusive, so a saved schedule of 01/03 to 10/03 clashes
-                    ' with a new request that starts on 05/03 or ends on 10/03. Only rows whose
-                    ' hdnsaved parses to a number above zero count, and Val gives 0 for empty or
-                    ' non-numeric text.
-                    If ((dtpFromDate >= dtpCreated And dtpFromDate <= dtpScheduleToDate) Or (dtpToDate >= dtpCreated And dtpToDate <= dtpScheduleToDate)) And Val(CType(rpt.Items(itm).FindControl("hdnsaved"), HtmlInputHidden).Value) > 0 Then
+                    ' with a new request that starts on or before 10/03 and ends on or after 01/03.
+                    ' Only rows whose hdnsaved parses to a number above zero count, and Val gives 0
+                    ' for empty or non-numeric text.
+                    If (dtpFromDate <= dtpScheduleToDate And dtpToDate >= dtpCreated) And Val(CType(rpt.Items(itm).FindControl("hdnsaved"), HtmlInputHidden).Value) > 0 Then
 
                         ' confirm_value drives a two-postback handshake. On the first click it is
                         ' empty, so the dialog is shown, the value is set to "N" on both client

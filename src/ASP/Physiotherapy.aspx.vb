@@ -376,9 +376,10 @@ Partial Public Class emr_physiotherapy_aspx
         ' ItemIndex is zero-based, so the first row shows "1".
         target.SetDataBoundString(0, Convert.ToString(container.ItemIndex + 1, CultureInfo.CurrentCulture))
         ' The same column feeds both the display text and the hidden value, so both always match.
-        ' A Nothing or DBNull value renders as an empty string.
-        target.SetDataBoundString(1, Convert.ToString(container.DataItem("TRC_DESC"), CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, Convert.ToString(container.DataItem("TRC_DESC"), CultureInfo.CurrentCulture))
+        ' A Nothing or DBNull value renders as an empty string; the text is HTML-encoded for markup
+        ' and the single-quoted attribute.
+        target.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("TRC_DESC"), CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(Convert.ToString(container.DataItem("TRC_DESC"), CultureInfo.CurrentCulture)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode>

@@ -63,8 +63,11 @@ Public Class PageTests
         Dim opn = Insert("op_consultation", New With {.vsc_slno = visit, .pt_no = pt, .do_code = "D1"})("opn_key")
         Insert("op_consultation_icd", New With {.opn_key = opn, .icd_level = 1, .icd_code = "M54.5", .icd_desc = "Low back pain"})
         Insert("visit_referral", New With {.vsc_slno = visit, .vrc_reqby = referrer, .vrc_remarks = "Assess " & pt})
+        Dim treatment = "Ice 'n' heat <" & pt & ">"
+        Insert("treatment", New With {.tr_code = pt, .trc_desc = treatment})
         Dim page As New PageClient
         page.Open(Op(pt, visit))
+        Assert.Contains(treatment, Text.RegularExpressions.Regex.Matches(page.Html, "id=""hidDesc"" value='([^']*)'").Cast(Of Text.RegularExpressions.Match).Select(Function(m) Net.WebUtility.HtmlDecode(m.Groups(1).Value)))
         Assert.Equal("Low back pain(M54.5)", page.Fields("txtDiagnosis"))
         Assert.Equal("Referrer " & referrer, page.Fields("txtrefdoc"))
         Assert.Equal("1", page.Fields("reftype"))
@@ -329,6 +332,12 @@ Public Class PageTests
         Assert.Equal(procedure & "~slow~" & Sql("SELECT pdc_desc FROM physio_procedure WHERE pd_code = @p0", procedure).Rows(0)(0), table(1))
         Assert.Equal("Y", page.Method("CancelSchedule", New With {.Phycode = code}))
         Assert.Equal("Y", Sql("SELECT phc_cancel FROM physio_request WHERE physiocode = @p0", CInt(code)).Rows(0)(0))
+        ' A completed procedure whose cancel flag is "N" shows as completed.
+        Dim done = NewProcedure()
+        Insert("physio_schedule", New With {.physiocode = CInt(code), .phy_date = Today.AddDays(2), .pd_code = done, .phy_resultstatus = "Y", .prc_cancel = "N", .resultentered = Now})
+        table = page.Method("CreateProcedureTable", New With {.paramData = New With {.pcode = code, .pdate = D(Today.AddDays(2)), .type = "OP", .mix = ""}})
+        Assert.Contains("value='" & done & "'/></td><td style='width:50%;'><input type='text' runat='server' maxlength='250' disabled id='txtproremark'", table(0))
+        Assert.Contains("id='imgcompleted'", table(0))
     End Sub
 
 End Class
