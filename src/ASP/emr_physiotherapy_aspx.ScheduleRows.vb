@@ -25,7 +25,7 @@ Partial Public Class emr_physiotherapy_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                    " & vbCrLf & "                                                    "))
 
         Dim __ctrl2 As System.Web.UI.HtmlControls.HtmlInputText
 
@@ -87,8 +87,8 @@ Partial Public Class emr_physiotherapy_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
-        ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                    ")
+        ctrl.SetStaticString(1, vbCrLf & "                                                ")
 
         AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control65)
 
@@ -476,7 +476,7 @@ Partial Public Class emr_physiotherapy_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(1, 1)
 
-        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                        ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                        ")
 
         AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control77)
 
@@ -542,8 +542,8 @@ Partial Public Class emr_physiotherapy_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
-        ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                    ")
+        ctrl.SetStaticString(1, vbCrLf & "                                                    " & vbCrLf & "                                                    ")
 
         AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control78)
 
@@ -746,7 +746,7 @@ Partial Public Class emr_physiotherapy_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                 <img id='imgCopy' class='imgCopy' src='../img/copyall.png' title='Copy selected date procdure to below dates' />" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                                 <img id='imgCopy' class='imgCopy' src='../img/copyall.png' title='Copy selected date procdure to below dates' />" & vbCrLf & "                                                "))
 
         __ctrl = ctrl
 
@@ -818,7 +818,7 @@ Partial Public Class emr_physiotherapy_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
 
-        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            </tbody> </table>" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                        "))
+        __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                            </tbody> </table>" & vbCrLf & "                                        "))
 
     End Sub
 
@@ -885,8 +885,8 @@ Partial Public Class emr_physiotherapy_aspx
 
         ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
 
-        ctrl.SetStaticString(0, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                    ")
-        ctrl.SetStaticString(1, "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "                                                ")
+        ctrl.SetStaticString(0, vbCrLf & "                                                    ")
+        ctrl.SetStaticString(1, vbCrLf & "                                                ")
 
         AddHandler ctrl.DataBinding, New System.EventHandler(AddressOf Me.__DataBind__control88)
 
