@@ -12,9 +12,9 @@ Partial Class EMR_Physiotherapy
     ''' returns False, so the form can be left partly filled.
     ''' </summary>
     Private Function LoadPhysioTherapy() As Boolean
-        Dim ObjPhysioThreapyRep As PhysiotherapyBLL = New PhysiotherapyBLL()
-        Dim objPhysioScheduleBLR As PhysiotherapyScheduleBLL = New PhysiotherapyScheduleBLL()
-        Dim dtDiagnosis As New DataTable
+        Dim objPhysiotherapyBLL As PhysiotherapyBLL = New PhysiotherapyBLL()
+        Dim objPhysioScheduleBLL As PhysiotherapyScheduleBLL = New PhysiotherapyScheduleBLL()
+        Dim dtData As New DataTable
         Dim objdiagnosis = New DiagnosisBLL
         Dim dr As DataRow()
         Dim objOpconsultDto As New OpConsultDto
@@ -22,8 +22,6 @@ Partial Class EMR_Physiotherapy
         Dim objGen As GenFunction = New GenFunction
         Dim datevisit As Date
         Dim j As Integer
-        Dim Referstatus = 0
-        Dim Phctype = 0
         Dim StrPrevVisitNo As String = ""
         Try
             ''##To get the first attempt visit number,it is add on 23-11-2021
@@ -32,19 +30,19 @@ Partial Class EMR_Physiotherapy
             Else
                 StrPrevVisitNo = Request("VisitNo")
             End If
-            dtDiagnosis = ObjPhysioThreapyRep.PhysioTherapyDoctors("", "")
+            dtData = objPhysiotherapyBLL.PhysioTherapyDoctors("", "")
 
-            dpPhysioTherapist.DataSource = dtDiagnosis
+            dpPhysioTherapist.DataSource = dtData
             dpPhysioTherapist.DataTextField = "DOC_NAME"
             dpPhysioTherapist.DataValueField = "DO_CODE"
             dpPhysioTherapist.DataBind()
 
-            Dim strdefaultdocCode = objPhysioScheduleBLR.getdefaultphysiodoc()
+            Dim strdefaultdocCode = objPhysioScheduleBLL.getdefaultphysiodoc()
             If strdefaultdocCode <> "" Then
                 ' The default therapist is only a starting value. A saved request overrides it
                 ' with PHYSIO_DOCODE, and any value set here must be one of the bound DO_CODE
                 ' values.
-                dpPhysioTherapist.SelectedValue = objPhysioScheduleBLR.getdefaultphysiodoc()
+                dpPhysioTherapist.SelectedValue = strdefaultdocCode
             End If
 
             '------------to carte new request enable disable 08-10-2021
@@ -59,14 +57,14 @@ Partial Class EMR_Physiotherapy
                 End If
 
                 objOpconsultDto = objOpconsult.GetOpConsultation(StrPrevVisitNo, Request("pt_no"), Request("DoCode"), "N")
-                dtDiagnosis = objdiagnosis.LoadDiagnosis(Request("pt_no"), 0, "", "")
+                dtData = objdiagnosis.LoadDiagnosis(Request("pt_no"), 0, "", "")
 
 
                 If objOpconsultDto.OpnKey > 0 Then
                     ' Only diagnoses for this consultation, ordered by ICD_LEVEL, are joined as
                     ' "desc(code)" with ", ", e.g. "A(X1), B(X2)". A row with a null ICD_DESC adds
                     ' an empty entry.
-                    dr = dtDiagnosis.Select("OPN_KEY=" & objOpconsultDto.OpnKey, "ICD_LEVEL asc")
+                    dr = dtData.Select("OPN_KEY=" & objOpconsultDto.OpnKey, "ICD_LEVEL asc")
                     For j = 0 To dr.Length - 1
                         If txtDiagnosis.Value <> "" Then
                             txtDiagnosis.Value = txtDiagnosis.Value + ", " + IIf(IsDBNull(dr(j)("ICD_DESC")), "", dr(j)("ICD_DESC") & "(" & dr(j)("ICD_CODE").ToString().Trim() & ")")
@@ -78,17 +76,17 @@ Partial Class EMR_Physiotherapy
                 End If
 
 
-                dtDiagnosis = objPhysioScheduleBLR.getreferenceremark(StrPrevVisitNo)
+                dtData = objPhysioScheduleBLL.getreferenceremark(StrPrevVisitNo)
 
                 ' A referral remark for the visit presets an internal referral. A saved request
                 ' read below can replace the referrer and the radio choice.
-                If dtDiagnosis.Rows.Count > 0 Then
-                    txtrefremark.Value = dtDiagnosis.Rows(0)("VRC_REMARKS").ToString()
+                If dtData.Rows.Count > 0 Then
+                    txtrefremark.Value = dtData.Rows(0)("VRC_REMARKS").ToString()
                     rbinternal.Checked = True
                     rbexternal.Checked = False
                     rbnone.Checked = False
-                    txtrefdoc.Value = dtDiagnosis.Rows(0)("DOc_name").ToString()
-                    hidDocCode.Value = dtDiagnosis.Rows(0)("VRC_REQBY").ToString()
+                    txtrefdoc.Value = dtData.Rows(0)("DOc_name").ToString()
+                    hidDocCode.Value = dtData.Rows(0)("VRC_REQBY").ToString()
                 End If
 
                 Dim OpIp As String = ""
@@ -100,32 +98,32 @@ Partial Class EMR_Physiotherapy
                 End If
 
                 Dim DatReq As New DataTable
-                DatReq = objPhysioScheduleBLR.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, StrPrevVisitNo, "N")
+                DatReq = objPhysioScheduleBLL.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, StrPrevVisitNo, "N")
 
                 rptPhysioData.DataSource = DatReq
                 rptPhysioData.DataBind()
 
-                dtDiagnosis = objPhysioScheduleBLR.LoadDetails(Request("Pt_No"), Request("DoCode"), StrPrevVisitNo, "", "N", "")
-                If dtDiagnosis.Rows.Count > 0 Then
+                dtData = objPhysioScheduleBLL.LoadDetails(Request("Pt_No"), Request("DoCode"), StrPrevVisitNo, "", "N", "")
+                If dtData.Rows.Count > 0 Then
                     ' A saved request replaces the ICD text built above with its own DIAGNOSIS
                     ' value.
-                    txtDiagnosis.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("DIAGNOSIS")), "", dtDiagnosis.Rows(0)("DIAGNOSIS"))
-                    txtTreatments.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("TREATMENT")), "", dtDiagnosis.Rows(0)("TREATMENT"))
+                    txtDiagnosis.Value = IIf(IsDBNull(dtData.Rows(0)("DIAGNOSIS")), "", dtData.Rows(0)("DIAGNOSIS"))
+                    txtTreatments.Value = IIf(IsDBNull(dtData.Rows(0)("TREATMENT")), "", dtData.Rows(0)("TREATMENT"))
 
-                    If IsDBNull(dtDiagnosis.Rows(0)("PHY_STARTDATE")) = False Then
-                        txtStartDate.Value = objGen.GetDateString(CType(dtDiagnosis.Rows(0)("PHY_STARTDATE"), DateTime), "dd/MM/yyyy")
+                    If IsDBNull(dtData.Rows(0)("PHY_STARTDATE")) = False Then
+                        txtStartDate.Value = objGen.GetDateString(CType(dtData.Rows(0)("PHY_STARTDATE"), DateTime), "dd/MM/yyyy")
                     End If
-                    If IsDBNull(dtDiagnosis.Rows(0)("PHY_ENDDATE")) = False Then
+                    If IsDBNull(dtData.Rows(0)("PHY_ENDDATE")) = False Then
                     End If
                     ' The end date box is filled from PHN_DURATION.
-                    txtEndDate.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHN_DURATION")), "", dtDiagnosis.Rows(0)("PHN_DURATION"))
-                    hidPhysioCode.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHYSIOCODE")), "", dtDiagnosis.Rows(0)("PHYSIOCODE"))
-                    dpPhysioTherapist.SelectedValue = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHYSIO_DOCODE")), "", dtDiagnosis.Rows(0)("PHYSIO_DOCODE"))
+                    txtEndDate.Value = IIf(IsDBNull(dtData.Rows(0)("PHN_DURATION")), "", dtData.Rows(0)("PHN_DURATION"))
+                    hidPhysioCode.Value = IIf(IsDBNull(dtData.Rows(0)("PHYSIOCODE")), "", dtData.Rows(0)("PHYSIOCODE"))
+                    dpPhysioTherapist.SelectedValue = IIf(IsDBNull(dtData.Rows(0)("PHYSIO_DOCODE")), "", dtData.Rows(0)("PHYSIO_DOCODE"))
 
-                    txtrefdoc.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("DOCNAME")), "", dtDiagnosis.Rows(0)("DOCNAME"))
-                    hidDocCode.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("phy_refdocode")), "", dtDiagnosis.Rows(0)("phy_refdocode"))
+                    txtrefdoc.Value = IIf(IsDBNull(dtData.Rows(0)("DOCNAME")), "", dtData.Rows(0)("DOCNAME"))
+                    hidDocCode.Value = IIf(IsDBNull(dtData.Rows(0)("phy_refdocode")), "", dtData.Rows(0)("phy_refdocode"))
                     ' A null auto-generate flag counts as "N"; only an exact "Y" ticks the box.
-                    If IIf(IsDBNull(dtDiagnosis.Rows(0)("PHC_AUTOGENSCHEDULEIP")), "N", dtDiagnosis.Rows(0)("PHC_AUTOGENSCHEDULEIP")) = "Y" Then
+                    If IIf(IsDBNull(dtData.Rows(0)("PHC_AUTOGENSCHEDULEIP")), "N", dtData.Rows(0)("PHC_AUTOGENSCHEDULEIP")) = "Y" Then
                         chkautogenerate.Checked = True
                     Else
                         chkautogenerate.Checked = False
@@ -134,15 +132,15 @@ Partial Class EMR_Physiotherapy
                     ' A null or empty source selects none. "IN" and "OUT" pick internal or
                     ' external. Any other value leaves the radios as set earlier, e.g. internal
                     ' from the referral remark.
-                    If IIf(IsDBNull(dtDiagnosis.Rows(0)("phc_referedfrom")), "", dtDiagnosis.Rows(0)("phc_referedfrom")) = "" Then
+                    If IIf(IsDBNull(dtData.Rows(0)("phc_referedfrom")), "", dtData.Rows(0)("phc_referedfrom")) = "" Then
                         rbnone.Checked = True
                     Else
-                        If dtDiagnosis.Rows(0)("phc_referedfrom").ToString() = "IN" Then
+                        If dtData.Rows(0)("phc_referedfrom").ToString() = "IN" Then
                             rbinternal.Checked = True
                             rbnone.Checked = False
                             rbexternal.Checked = False
 
-                        ElseIf dtDiagnosis.Rows(0)("phc_referedfrom").ToString() = "OUT" Then
+                        ElseIf dtData.Rows(0)("phc_referedfrom").ToString() = "OUT" Then
                             rbexternal.Checked = True
                             rbinternal.Checked = False
                             rbnone.Checked = False
@@ -159,39 +157,39 @@ Partial Class EMR_Physiotherapy
                 End If
             ElseIf Request("OPIP") = "IP" Then
 
-                dtDiagnosis = objPhysioScheduleBLR.LoadDetails(Request("Pt_No"), Request("DoCode"), "", Request("IpNo"), "N", "")
-                If dtDiagnosis.Rows.Count > 0 Then
+                dtData = objPhysioScheduleBLL.LoadDetails(Request("Pt_No"), Request("DoCode"), "", Request("IpNo"), "N", "")
+                If dtData.Rows.Count > 0 Then
                     ' New request is offered only when an IP request already exists and the caller
                     ' is not RE.
                     If Request("CallFrom") <> "RE" Then
                         btnNewReq.Visible = True
                     End If
-                    txtDiagnosis.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("DIAGNOSIS")), "", dtDiagnosis.Rows(0)("DIAGNOSIS"))
-                    txtTreatments.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("TREATMENT")), "", dtDiagnosis.Rows(0)("TREATMENT"))
+                    txtDiagnosis.Value = IIf(IsDBNull(dtData.Rows(0)("DIAGNOSIS")), "", dtData.Rows(0)("DIAGNOSIS"))
+                    txtTreatments.Value = IIf(IsDBNull(dtData.Rows(0)("TREATMENT")), "", dtData.Rows(0)("TREATMENT"))
                     ' Invariant culture keeps the dd/MM/yyyy slashes whatever the server culture
                     ' is.
-                    txtStartDate.Value = If(IsDBNull(dtDiagnosis.Rows(0)("PHY_STARTDATE")), "", CDate(dtDiagnosis.Rows(0)("PHY_STARTDATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
-                    txtEndDate.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHN_DURATION")), "", dtDiagnosis.Rows(0)("PHN_DURATION"))
-                    hidPhysioCode.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHYSIOCODE")), "", dtDiagnosis.Rows(0)("PHYSIOCODE"))
-                    dpPhysioTherapist.SelectedValue = IIf(IsDBNull(dtDiagnosis.Rows(0)("PHYSIO_DOCODE")), "", dtDiagnosis.Rows(0)("PHYSIO_DOCODE"))
+                    txtStartDate.Value = If(IsDBNull(dtData.Rows(0)("PHY_STARTDATE")), "", CDate(dtData.Rows(0)("PHY_STARTDATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
+                    txtEndDate.Value = IIf(IsDBNull(dtData.Rows(0)("PHN_DURATION")), "", dtData.Rows(0)("PHN_DURATION"))
+                    hidPhysioCode.Value = IIf(IsDBNull(dtData.Rows(0)("PHYSIOCODE")), "", dtData.Rows(0)("PHYSIOCODE"))
+                    dpPhysioTherapist.SelectedValue = IIf(IsDBNull(dtData.Rows(0)("PHYSIO_DOCODE")), "", dtData.Rows(0)("PHYSIO_DOCODE"))
 
-                    txtrefdoc.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("DOCNAME")), "", dtDiagnosis.Rows(0)("DOCNAME"))
-                    hidDocCode.Value = IIf(IsDBNull(dtDiagnosis.Rows(0)("phy_refdocode")), "", dtDiagnosis.Rows(0)("phy_refdocode"))
-                    If IIf(IsDBNull(dtDiagnosis.Rows(0)("PHC_AUTOGENSCHEDULEIP")), "N", dtDiagnosis.Rows(0)("PHC_AUTOGENSCHEDULEIP")) = "Y" Then
+                    txtrefdoc.Value = IIf(IsDBNull(dtData.Rows(0)("DOCNAME")), "", dtData.Rows(0)("DOCNAME"))
+                    hidDocCode.Value = IIf(IsDBNull(dtData.Rows(0)("phy_refdocode")), "", dtData.Rows(0)("phy_refdocode"))
+                    If IIf(IsDBNull(dtData.Rows(0)("PHC_AUTOGENSCHEDULEIP")), "N", dtData.Rows(0)("PHC_AUTOGENSCHEDULEIP")) = "Y" Then
                         chkautogenerate.Checked = True
                     Else
                         chkautogenerate.Checked = False
                     End If
 
-                    If IIf(IsDBNull(dtDiagnosis.Rows(0)("phc_referedfrom")), "", dtDiagnosis.Rows(0)("phc_referedfrom")) = "" Then
+                    If IIf(IsDBNull(dtData.Rows(0)("phc_referedfrom")), "", dtData.Rows(0)("phc_referedfrom")) = "" Then
                         rbnone.Checked = True
                     Else
-                        If dtDiagnosis.Rows(0)("phc_referedfrom").ToString() = "IN" Then
+                        If dtData.Rows(0)("phc_referedfrom").ToString() = "IN" Then
                             rbinternal.Checked = True
                             rbnone.Checked = False
                             rbexternal.Checked = False
 
-                        ElseIf dtDiagnosis.Rows(0)("phc_referedfrom").ToString() = "OUT" Then
+                        ElseIf dtData.Rows(0)("phc_referedfrom").ToString() = "OUT" Then
                             rbexternal.Checked = True
                             rbinternal.Checked = False
                             rbnone.Checked = False
@@ -208,7 +206,7 @@ Partial Class EMR_Physiotherapy
                     End If
 
                     Dim DatReq As New DataTable
-                    DatReq = objPhysioScheduleBLR.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, Request("IpNo"), "N")
+                    DatReq = objPhysioScheduleBLL.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, Request("IpNo"), "N")
 
                     rptPhysioData.DataSource = DatReq
                     rptPhysioData.DataBind()
@@ -222,7 +220,7 @@ Partial Class EMR_Physiotherapy
                     End If
 
                     Dim DatReq As New DataTable
-                    DatReq = objPhysioScheduleBLR.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, Request("IpNo"), "N")
+                    DatReq = objPhysioScheduleBLL.GetPhysiotherapyRequest(Request("Pt_No"), Request("DoCode"), OpIp, Request("IpNo"), "N")
 
                     rptPhysioData.DataSource = DatReq
                     rptPhysioData.DataBind()
@@ -238,9 +236,9 @@ Partial Class EMR_Physiotherapy
 
             ' Treatments load for both OP and IP; with none, the view button is hidden and the
             ' repeater is bound empty.
-            dtDiagnosis = objPhysioScheduleBLR.Loadtreatment()
-            If dtDiagnosis.Rows.Count > 0 Then
-                rptTreatment.DataSource = dtDiagnosis
+            dtData = objPhysioScheduleBLL.Loadtreatment()
+            If dtData.Rows.Count > 0 Then
+                rptTreatment.DataSource = dtData
                 rptTreatment.DataBind()
             Else
                 btnTreatmentsView.Visible = False
@@ -249,9 +247,9 @@ Partial Class EMR_Physiotherapy
             End If
 
             ' This depends on hidPhysioCode set by the branches above, so it must stay after them.
-            dtDiagnosis = objPhysioScheduleBLR.LoadDiagnosis(Request("DoCode"), hidPhysioCode.Value)
-            If dtDiagnosis.Rows.Count > 0 Then
-                rptrdiagnosis.DataSource = dtDiagnosis
+            dtData = objPhysioScheduleBLL.LoadDiagnosis(Request("DoCode"), hidPhysioCode.Value)
+            If dtData.Rows.Count > 0 Then
+                rptrdiagnosis.DataSource = dtData
                 rptrdiagnosis.DataBind()
                 ' With saved diagnoses, the add-diagnosis button and then the dialog close button
                 ' are clicked on the client, in that order.
@@ -280,20 +278,19 @@ Partial Class EMR_Physiotherapy
 
     'Disabling the date field
     Function disabledate() As Boolean
-        Dim dtValue As New System.Web.UI.WebControls.Repeater
-        Dim txtCaldate As New System.Web.UI.HtmlControls.HtmlInputText
-        Dim imgcaldate As New System.Web.UI.HtmlControls.HtmlImage
+        Dim rptrSchedule As Repeater
+        Dim txtCaldate As HtmlInputText
         Try
             For ik = 0 To rptr_ipload.Items.Count - 1
-                dtValue = CType(rptr_ipload.Items(ik).FindControl("rptr_ipschedule"), Repeater)
+                rptrSchedule = CType(rptr_ipload.Items(ik).FindControl("rptr_ipschedule"), Repeater)
                 txtCaldate = CType(rptr_ipload.Items(ik).FindControl("txtphydate"), HtmlInputText)
 
                 Dim k As Integer = 0
                 Dim statusres As String
                 Dim statuspt As String
-                For kk = 0 To dtValue.Items.Count - 1
-                    statusres = CType(dtValue.Items(kk).FindControl("hdnresultstatus"), HtmlInputHidden).Value
-                    statuspt = CType(dtValue.Items(kk).FindControl("hdnstopdate"), HtmlInputHidden).Value
+                For kk = 0 To rptrSchedule.Items.Count - 1
+                    statusres = CType(rptrSchedule.Items(kk).FindControl("hdnresultstatus"), HtmlInputHidden).Value
+                    statuspt = CType(rptrSchedule.Items(kk).FindControl("hdnstopdate"), HtmlInputHidden).Value
                     ' The values are trimmed, so padded "Y " counts as a result, and a stop date
                     ' of only spaces counts as none.
                     If statusres.Trim = "Y" Or statuspt.Trim <> "" Then
