@@ -12,7 +12,7 @@ Partial Class EMR_Physiotherapy
 
     Protected Sub btnNewReq_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewReq.ServerClick
         Dim gen As New GenFunction()
-        Dim dtpCreated As Date
+        Dim dtpScheduleFromDate As Date
         Dim dtpToDate As Date
         Dim dtpFromDate As Date
         Dim dtpScheduleToDate As Date
@@ -28,12 +28,12 @@ Partial Class EMR_Physiotherapy
             If rpt.Items.Count > 0 Then
                 For itm As Integer = 0 To 0
                     gen.ConvertToDate(CType(rpt.Items(itm).FindControl("hdnEnddate"), HtmlInputHidden).Value, dtpScheduleToDate, "dd/MM/yyyy")
-                    gen.ConvertToDate(CType(rpt.Items(itm).FindControl("hdnStartDate"), HtmlInputHidden).Value, dtpCreated, "dd/MM/yyyy")
+                    gen.ConvertToDate(CType(rpt.Items(itm).FindControl("hdnStartDate"), HtmlInputHidden).Value, dtpScheduleFromDate, "dd/MM/yyyy")
                     ' Both ranges are inclusive, so a saved schedule of 01/03 to 10/03 clashes
                     ' with a new request that starts on or before 10/03 and ends on or after 01/03.
                     ' Only rows whose hdnsaved parses to a number above zero count, and Val gives 0
                     ' for empty or non-numeric text.
-                    If (dtpFromDate <= dtpScheduleToDate And dtpToDate >= dtpCreated) And Val(CType(rpt.Items(itm).FindControl("hdnsaved"), HtmlInputHidden).Value) > 0 Then
+                    If (dtpFromDate <= dtpScheduleToDate And dtpToDate >= dtpScheduleFromDate) And Val(CType(rpt.Items(itm).FindControl("hdnsaved"), HtmlInputHidden).Value) > 0 Then
 
                         ' confirm_value drives a two-postback handshake. On the first click it is
                         ' empty, so the dialog is shown, the value is set to "N" on both client
@@ -96,12 +96,10 @@ Partial Class EMR_Physiotherapy
                     End If
                 End If
             End If
-            rpt = Nothing
             hidPhysioCode.Value = ""
             txtTreatments.Value = ""
-            Dim dterrordata As New DataTable
             ' Binding an empty table clears the listed schedule rows before Loaddate runs.
-            rptr_load.DataSource = dterrordata
+            rptr_load.DataSource = New DataTable
             rptr_load.DataBind()
             Loaddate()
 
@@ -114,14 +112,14 @@ Partial Class EMR_Physiotherapy
 
 
     Public Function LoadPhyDetails() As Boolean
-        Dim dtErrorData As New DataTable
+        Dim dtDates As New DataTable
         Dim gen As New GenFunction()
-        Dim gen1 As New PhysiotherapyScheduleBLL()
-        Dim dtpCreated As Date
-        Dim datatable As New DataTable
-        dtErrorData = gen1.GetprevScheduledates(Request("Pt_No"), hidphyDetCode.Value)
-        If dtErrorData.Rows.Count > 0 Then
-            rptr_loadDet.DataSource = dtErrorData
+        Dim objPhysioScheduleBLL As New PhysiotherapyScheduleBLL()
+        Dim dtpRowDate As Date
+        Dim dtProcedures As New DataTable
+        dtDates = objPhysioScheduleBLL.GetprevScheduledates(Request("Pt_No"), hidphyDetCode.Value)
+        If dtDates.Rows.Count > 0 Then
+            rptr_loadDet.DataSource = dtDates
             rptr_loadDet.DataBind()
 
             hdnPrevDetails.Value = 1
@@ -133,12 +131,12 @@ Partial Class EMR_Physiotherapy
             For cnt = 0 To rpt.Items.Count - 1
                 proclist = ""
                 datastr = ""
-                gen.ConvertToDate(CType(rpt.Items(cnt).FindControl("txtphydate"), HtmlInputText).Value, dtpCreated, "dd/MM/yyyy")
+                gen.ConvertToDate(CType(rpt.Items(cnt).FindControl("txtphydate"), HtmlInputText).Value, dtpRowDate, "dd/MM/yyyy")
                 ' Procedures are fetched by hidphyDetCode, the row's parsed date and its session, so each bound
                 ' row costs one more query.
-                datatable = gen1.getprevprocedures(hidphyDetCode.Value, dtpCreated, CType(rpt.Items(cnt).FindControl("hdnSessionCode"), HtmlInputHidden).Value)
-                If datatable.Rows.Count > 0 Then
-                    For Each dr As DataRow In datatable.Rows
+                dtProcedures = objPhysioScheduleBLL.getprevprocedures(hidphyDetCode.Value, dtpRowDate, CType(rpt.Items(cnt).FindControl("hdnSessionCode"), HtmlInputHidden).Value)
+                If dtProcedures.Rows.Count > 0 Then
+                    For Each dr As DataRow In dtProcedures.Rows
                         If proclist <> "" Then
                             proclist = proclist & "~"
                         End If
@@ -168,10 +166,9 @@ Partial Class EMR_Physiotherapy
                 CType(rpt.Items(cnt).FindControl("hdnmix"), HtmlInputHidden).Value = proclist
                 CType(rpt.Items(cnt).FindControl("divprlist"), HtmlGenericControl).InnerHtml = datastr
             Next cnt
-            rpt = Nothing
         Else
             ' Binding the empty result still clears any rows shown by an earlier load.
-            rptr_loadDet.DataSource = dtErrorData
+            rptr_loadDet.DataSource = dtDates
             rptr_loadDet.DataBind()
         End If
         ' This runs in both branches, so the client redraws even when no earlier sessions were
