@@ -112,9 +112,6 @@ Partial Class EMR_Physiotherapy
             If rptr_ipload.Items.Count() > 0 Then
                 RunScript("$('#minimize').show();", True)
             End If
-            If rptr_ipload.Items.Count() > 0 Then
-                RunScript("$('#minimize').show();", True)
-            End If
             RunScript("drawtableip();hidecopyall();", True)
             disabledate()
             Return True
@@ -162,7 +159,6 @@ Partial Class EMR_Physiotherapy
     Protected Sub btncopy_ServerClick(sender As Object, e As EventArgs) Handles btncopy.ServerClick
         Dim objBLLPhysioThera As New PhysiotherapyScheduleBLL
         Dim ddlsessionList As New HtmlSelect
-        Dim ddlsessionListtoCopy As New HtmlSelect
         Dim rptrSelect As New Repeater
         Dim rptrSelect1 As New Repeater
         Dim dtsession As New DataTable
@@ -307,14 +303,12 @@ Partial Class EMR_Physiotherapy
     <WebMethod()> _
     Public Shared Function LoadProcedureSelection(ByVal paramData As Dictionary(Of String, String)) As String
         Dim objschedule As New PhysiotherapyScheduleBLL
-        Dim startdate As Date
         Dim strHTML As String = ""
         Dim objGenFun As New GenFunction
-        Dim ScheduleStartDate As Date = New Date()
         Dim StrVno As String = ""
         Dim strpt_no As String = ""
-        Dim stridno As String = ""
-        Dim dtOrigidCodeForCapture As New DataTable
+        Dim strdocode As String = ""
+        Dim dtProcedures As New DataTable
         Dim intcou As Integer = 0
         Try
             strHTML &= "<table id='tblproclist' class='CommonTable dataTable' width='100%' border='0' cellspacing='0'  style='width: 100%; padding:0px;margin-top:1px;' >"
@@ -326,18 +320,18 @@ Partial Class EMR_Physiotherapy
                 strpt_no = paramData("ptno").ToString.Trim
             End If
             If paramData("docode") <> "" Then
-                stridno = paramData("docode").ToString.Trim
+                strdocode = paramData("docode").ToString.Trim
             End If
             If paramData("OPIP").ToString().Trim = "OP" Then
-                dtOrigidCodeForCapture = objschedule.Loadprocedures(strpt_no, StrVno)
+                dtProcedures = objschedule.Loadprocedures(strpt_no, StrVno)
             ElseIf paramData("OPIP").ToString().Trim = "IP" Then
-                dtOrigidCodeForCapture = objschedule.Loadproceduresip(stridno, "")
+                dtProcedures = objschedule.Loadproceduresip(strdocode, "")
             End If
 
-            If dtOrigidCodeForCapture.Rows.Count > 0 Then
+            If dtProcedures.Rows.Count > 0 Then
 
                 strHTML = strHTML & "<tbody>"
-                For Each row As Object In dtOrigidCodeForCapture.Rows
+                For Each row As Object In dtProcedures.Rows
                     intcou = intcou + 1
                     strHTML = strHTML & "<tr  class='RwData'><td id='thsl' class='tblRwIndx'>" & intcou & "</td>"
                     strHTML = strHTML & "<td>" & row("PDC_DESC") & "</td>"
@@ -433,14 +427,11 @@ Partial Class EMR_Physiotherapy
 
     Public Sub loadPhysioProcedures()
         Dim objschedule As New PhysiotherapyScheduleBLL
-        Dim startdate As Date
         Dim objGenFun As New GenFunction
-        Dim ScheduleStartDate As Date = New Date()
         Dim StrVno As String = ""
         Dim strpt_no As String = ""
-        Dim stridno As String = ""
-        Dim dtOrigidCodeForCapture As New DataTable
-        Dim intcou As Integer = 0
+        Dim strdocode As String = ""
+        Dim dtProcedures As New DataTable
         Try
 
 
@@ -451,15 +442,15 @@ Partial Class EMR_Physiotherapy
                 strpt_no = Request("Pt_No").ToString.Trim
             End If
             If Request("DoCode") <> "" Then
-                stridno = Request("DoCode").ToString.Trim
+                strdocode = Request("DoCode").ToString.Trim
             End If
             If Request("OPIP").ToString().Trim = "OP" Then
-                dtOrigidCodeForCapture = objschedule.Loadprocedures(strpt_no, StrVno)
+                dtProcedures = objschedule.Loadprocedures(strpt_no, StrVno)
             ElseIf Request("OPIP").ToString().Trim = "IP" Then
-                dtOrigidCodeForCapture = objschedule.Loadproceduresip(stridno, "")
+                dtProcedures = objschedule.Loadproceduresip(strdocode, "")
             End If
 
-            rptProcSelection.DataSource = dtOrigidCodeForCapture
+            rptProcSelection.DataSource = dtProcedures
             rptProcSelection.DataBind()
         Catch ex As Exception
             objGenFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -504,14 +495,11 @@ Partial Class EMR_Physiotherapy
     Public Shared Function CancelSchedule(ByVal Phycode As String)
         Dim objBll As New PhysiotherapyBLL
         Dim objGenFun As New GenFunction
-        Dim Ret As Object = Nothing
         Try
             If objBll.CancelSchedule(Phycode) = True Then
-                Ret = "Y"
-                Return Ret
+                Return "Y"
             Else
-                Ret = "N"
-                Return Ret
+                Return "N"
             End If
         Catch ex As Exception
             objGenFun.AddToLogFile("Method : " + MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
