@@ -44,10 +44,8 @@ Partial Class EMR_Physiotherapy
                 End If
             End If
 
-            Dim No As Integer
             Dim enddate As Date
             If txtEndDate.Value <> "" Then
-                No = Convert.ToInt32(txtEndDate.Value)
                 GF.ConvertToDate(DirectCast(rptr_load.Items(rptr_load.Items.Count - 1).FindControl("hdndate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value.Trim(), PhysiotherapyScheduleDto.PhysioEndDate, "dd/MM/yyyy")
                 enddate = PhysiotherapyScheduleDto.PhysioEndDate
                 PhysiotherapyScheduleDto.phyduration = Convert.ToInt32(txtEndDate.Value)
@@ -137,9 +135,6 @@ Partial Class EMR_Physiotherapy
                     Dim startdate As Date
                     If GF.ConvertToDate(DirectCast(rptr_load.Items(i).FindControl("hdndate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value.Trim(), startdate, "dd/MM/yyyy") Then
                     End If
-                    If GF.ConvertToDate(DirectCast(rptr_load.Items(i).FindControl("hdndate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value.Trim(), startdate, "dd/MM/yyyy") Then
-
-                    End If
 
                     If startdate > enddate Then
                         enddate = startdate
@@ -161,7 +156,6 @@ Partial Class EMR_Physiotherapy
                     Dim date1 As Date
                     GF.ConvertToDate(DirectCast(rptr_load.Items(i).FindControl("hdndate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value.Trim(), date1, "dd/MM/yyyy")
                     PhysiotherapyprocedureDto.pd_code = "."
-                    PhysiotherapyprocedureDto.pd_code = PhysiotherapyprocedureDto.pd_code.Trim()
                     PhysiotherapyprocedureDto.ph_remark = ""
                     PhysiotherapyprocedureDto.phydate = date1
                     PhysiotherapyprocedureDto.times = 1
@@ -172,7 +166,6 @@ Partial Class EMR_Physiotherapy
                     Dim Date1 As Date
                     GF.ConvertToDate(DirectCast(rptr_load.Items(i).FindControl("hdndate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value.Trim(), Date1, "dd/MM/yyyy")
                     PhysiotherapyprocedureDto.pd_code = "."
-                    PhysiotherapyprocedureDto.pd_code = PhysiotherapyprocedureDto.pd_code.Trim()
                     PhysiotherapyprocedureDto.ph_remark = ""
                     PhysiotherapyprocedureDto.phydate = Date1
                     PhysiotherapyprocedureDto.times = 1
