@@ -32,7 +32,6 @@ Partial Public Class EMR_Physiotherapy
         Dim prop As New PhysiotherapyScheduleBLL
         Dim dstemp As DataTable
         Dim GF As New GenFunction
-        Dim fdt As Date = Nothing
         Dim ptno, visitslno, docode As String
         Dim StrTable As String = ""
         Dim strResult As String
@@ -111,7 +110,6 @@ Partial Public Class EMR_Physiotherapy
         Dim dstemp As DataTable
         Dim GF As New GenFunction
         Dim fdt As Date = Nothing
-        Dim FMdt As Date = Nothing
         Dim pcode, pdate As String
         Dim StrTable As String = ""
         Dim strResult As Object
@@ -130,14 +128,13 @@ Partial Public Class EMR_Physiotherapy
                 pcode = paramData("pcode").ToString().Trim()
             End If
             If GF.ConvertToDate(paramData("pdate"), fdt, "dd/MM/yyyy") = True Then
-                FMdt = fdt
                 ' OP and IP load the same previous procedures. Any other type builds rows only
                 ' from the mix string.
                 If paramData("type") = "OP" Then
-                    dstemp = BLL.getprevprocedures(pcode, FMdt, "")
+                    dstemp = BLL.getprevprocedures(pcode, fdt, "")
                 ElseIf paramData("type") = "IP" Then
 
-                    dstemp = BLL.getprevprocedures(pcode, FMdt, "")
+                    dstemp = BLL.getprevprocedures(pcode, fdt, "")
                 Else
                     dstemp.Columns.Add("physiotherapy_procedure")
                     dstemp.Columns.Add("pdc_desc")
@@ -185,7 +182,7 @@ Partial Public Class EMR_Physiotherapy
                         ' keeps only the procedure paths gathered from the rows before it.
                         If ds("PD_CODE").ToString.Trim = "." Then
                             StrTable = ""
-                            GoTo l
+                            GoTo SetResult
                         End If
                         If ds("PHY_RESULTSTATUS") = "Y" Then
                             ' The cancel flag is checked before ResultEntered, so a cancelled
@@ -237,7 +234,7 @@ Partial Public Class EMR_Physiotherapy
                     Next
                 End If
                 StrTable = StrTable & "</table>"
-l:              resultfilepath = resultfilepath.TrimEnd("~")
+SetResult:      resultfilepath = resultfilepath.TrimEnd("~")
                 ret(0) = StrTable
                 ret(1) = resultfilepath
             End If
