@@ -306,8 +306,7 @@ Partial Public Class emr_physiotherapy_aspx
 
     <DebuggerNonUserCode()>
     Public Overrides Function GetTypeHashCode() As Integer
-        Dim hashCode As Integer = -1320883017
-        Return hashCode
+        Return -1320883017
     End Function
 
     <DebuggerNonUserCode()>
@@ -324,8 +323,7 @@ Friend Class FastObjectFactory_app_web_physiotherapy_aspx_24f97c27
     End Sub
 
     Public Shared Function Create_ASP_emr_physiotherapy_aspx() As Object
-        Dim page As Object = New Global.ASP.emr_physiotherapy_aspx()
-        Return page
+        Return New Global.ASP.emr_physiotherapy_aspx()
     End Function
 End Class
 End Namespace
