@@ -18,7 +18,6 @@ Partial Class EMR_Physiotherapy
         Dim dtpScheduleToDate As Date
         Try
             Dim rpt As Repeater = rptr_load
-            ' The day comes first, so 05/03 is read as 5 March.
             gen.ConvertToDate(txtEDate.Value, dtpToDate, "dd/MM/yyyy")
             gen.ConvertToDate(txtSDate.Value, dtpFromDate, "dd/MM/yyyy")
             Dim Msgtext As String = ""

@@ -80,7 +80,6 @@ Partial Public Class EMR_Physiotherapy
             If dstemp.Rows.Count > 0 Then
 
                 For Each dr As Object In dstemp.Rows()
-                    ' Row numbers start at 1.
                     sln += 1
                     StrTable &= "<tr  class='RwData'><td id='thsl' class='tblRwIndx'>" & sln & "</td>"
                     StrTable &= "<td>" & HtmlText(dr("PDC_DESC")) & "</td>"

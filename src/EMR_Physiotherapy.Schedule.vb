@@ -27,7 +27,7 @@ Partial Class EMR_Physiotherapy
         Dim rptrSelect As New Repeater
         Dim dtsession As New DataTable
         Dim prevdate As Date
-        Dim Statu As Integer = 0
+        Dim ResultStatus As Integer = 0
         Try
             If objGenFun.ConvertToDate(txtStartDate.Value, ScheduleStartDate, "dd/MM/yyyy") = True Then
                 EndDate = ScheduleStartDate
@@ -45,9 +45,8 @@ Partial Class EMR_Physiotherapy
                     Else
                         For i As Integer = dtDates.Rows.Count - 1 To 0 Step -1
                             If i > daystoAdd - 1 Then
-                                Statu = 0
-                                Statu = objBLLPhysioThera.getresultstatus(hidPhysioCode.Value, dtDates.Rows(i)("PDATE"))
-                                If Statu = 0 Then
+                                ResultStatus = objBLLPhysioThera.getresultstatus(hidPhysioCode.Value, dtDates.Rows(i)("PDATE"))
+                                If ResultStatus = 0 Then
                                     dtDates.Rows.Remove(dtDates.Rows(i))
                                 End If
                             End If

@@ -19,7 +19,6 @@ Partial Public Class emr_physiotherapy_aspx
         ' them and every later instance reuses the same string resource and dependency list.
         If Not __initialized Then
             __stringResource = Me.ReadStringResource()
-            ' In VB the bound is the upper index, so String(1) holds two elements, 0 and 1.
             Dim dependencies As String() = New String(1) {}
             dependencies(0) = "~/EMR/Physiotherapy.aspx"
             dependencies(1) = "~/EMR/Physiotherapy.aspx.vb"
@@ -27,8 +26,7 @@ Partial Public Class emr_physiotherapy_aspx
             __initialized = True
         End If
         ' ScriptTimeout is in seconds and is reset on every request, since each request builds a
-        ' new page instance. 30,000,000 seconds is about 347 days (30,000,000 / 86,400 ≈ 347.2).
-        ' ASP.NET applies it only when debug compilation is off.
+        ' new page instance. ASP.NET applies it only when debug compilation is off.
         Server.ScriptTimeout = 30000000
     End Sub
 
@@ -373,7 +371,6 @@ Partial Public Class emr_physiotherapy_aspx
     Public Sub __DataBind__control6(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As DataBoundLiteralControl = DirectCast(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = DirectCast(target.BindingContainer, RepeaterItem)
-        ' ItemIndex is zero-based, so the first row shows "1".
         target.SetDataBoundString(0, Convert.ToString(container.ItemIndex + 1, CultureInfo.CurrentCulture))
         ' The same column feeds both the display text and the hidden value, so both always match.
         ' A Nothing or DBNull value renders as an empty string; the text is HTML-encoded for markup
